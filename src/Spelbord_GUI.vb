@@ -96,36 +96,13 @@ Public Class Spelbord_GUI
         Dim ml As MyLabel
         ml = CType(sender, MyLabel)
         'check if mouse position is not over this label but directly on the border of a cell otherwise drop will not occur downside: drag and drop ignores all labels in the cell
-        If e.X < 0 OrElse e.Y < 0 OrElse e.X > ml.Width OrElse e.Y > ml.Height Then
+        If e.Button = MouseButtons.Left AndAlso (e.X < 0 OrElse e.Y < 0 OrElse e.X > ml.Width OrElse e.Y > ml.Height) Then
             'if label content is not empty start drag and drop
             If ml.Image IsNot Nothing Then
                 Dim labelPositie As New Point(ml.X, ml.Y)
-                Dim drAct As DragDropEffects
-                ' DoDragDrop blocks until the drop ends, so Drag_Drop has already run. It returns
-                ' Move only if the target accepted the square.
-                drAct = DoDragDrop(labelPositie, DragDropEffects.Move)
-
-                If drAct = DragDropEffects.Move Then 'sleep de inhoud
-                    ml.AllowDrop = False
-                    ml.Text = "X"
-                    ml.Image = Nothing
-                End If
-
-                'check of het probleem gevonden is
-                If schaakbord.isBordCompleet Then
-                    ' This runs after every drag, even a rejected one. Disposing the main form
-                    ' ends the application.
-                    If MessageBox.Show("Proficiat, u hebt de puzzel opgelost!", "Proficiat", MessageBoxButtons.OK, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
-                        Me.Dispose()
-                    End If
-                Else
-                    'Peiling maken om te controleren of we nog een plaatsje hebben waar we naartoe kunnen verplaatsen
-                    If schaakbord.kanPaardVerplaatstWorden() = False Then
-                        If MessageBox.Show("Je kan geen richting meer uit!", "Afgelopen", MessageBoxButtons.OK, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
-                            Me.Dispose()
-                        End If
-                    End If
-                End If
+                ' Drag_Drop clears this square and checks the end of the game once it accepts a
+                ' square: Mono may still handle the drop after DoDragDrop has returned.
+                DoDragDrop(labelPositie, DragDropEffects.Move)
             End If
         End If
     End Sub
@@ -147,14 +124,35 @@ Public Class Spelbord_GUI
         ml = CType(sender, MyLabel)
 
         ' The knight must move before its square is marked visited, because isGeldigePlaats
-        ' refuses visited squares. Setting None on rejection makes DoDragDrop report None, so the
-        ' source label keeps the knight.
+        ' refuses visited squares. On rejection the source label keeps the knight.
         If drgevent.Effect = DragDropEffects.Move AndAlso schaakbord.isGeldigePlaats(ml.X, ml.Y) Then
             'verplaats het paard
             schaakbord.verplaatsPaard(ml.X, ml.Y)
             'verwijder label om zo zeker te zijn dat het paard niet twee keer op het bord voorkomt
             schaakbord.Bezocht(ml.X, ml.Y) = True
             ml.Image = My.Resources.knight
+
+            Dim labelPositie As Point = CType(drgevent.Data.GetData(GetType(Point)), Point)
+            Dim vorigelabel As MyLabel = lblbord(labelPositie.X, labelPositie.Y)
+            'sleep de inhoud
+            vorigelabel.AllowDrop = False
+            vorigelabel.Text = "X"
+            vorigelabel.Image = Nothing
+
+            'check of het probleem gevonden is
+            If schaakbord.isBordCompleet Then
+                ' Disposing the main form ends the application.
+                If MessageBox.Show("Proficiat, u hebt de puzzel opgelost!", "Proficiat", MessageBoxButtons.OK, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
+                    Me.Dispose()
+                End If
+            Else
+                'Peiling maken om te controleren of we nog een plaatsje hebben waar we naartoe kunnen verplaatsen
+                If schaakbord.kanPaardVerplaatstWorden() = False Then
+                    If MessageBox.Show("Je kan geen richting meer uit!", "Afgelopen", MessageBoxButtons.OK, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
+                        Me.Dispose()
+                    End If
+                End If
+            End If
         Else
             drgevent.Effect = DragDropEffects.None
         End If

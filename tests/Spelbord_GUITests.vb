@@ -7,6 +7,14 @@ Public Class Spelbord_GUITests
         Return CType(CType(gui.Controls(0), TableLayoutPanel).GetControlFromPosition(kolom, rij), MyLabel)
     End Function
 
+    ''' <summary>
+    ''' Drops a drag that carries the old square on a label, through the label's DragDrop event.
+    ''' </summary>
+    Private Shared Sub LaatLos(ByVal van As Point, ByVal doel As MyLabel)
+        Dim args As New DragEventArgs(New DataObject(van), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(doel, New Object() {args})
+    End Sub
+
     <Fact>
     Public Sub Start_PaardOpRij0Kolom4()
         Using gui As New Spelbord_GUI()
@@ -29,6 +37,26 @@ Public Class Spelbord_GUITests
             Assert.Equal(New Point(60, 110), tp.Location)
             Assert.Equal(60, Vakje(gui, 3, 3).Height)
             Assert.Equal(29.0F, Vakje(gui, 3, 3).Font.Size) ' half the 58 pixels inside the border
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaatLos_VerplaatstHetPaardAlleenNaarEenGeldigVakje()
+        Using gui As New Spelbord_GUI()
+            LaatLos(New Point(0, 4), Vakje(gui, 2, 4))
+            Assert.NotNull(Vakje(gui, 0, 4).Image)
+            Assert.Null(Vakje(gui, 2, 4).Image)
+
+            LaatLos(New Point(0, 4), Vakje(gui, 2, 3))
+            Assert.NotNull(Vakje(gui, 2, 3).Image)
+            Assert.Null(Vakje(gui, 0, 4).Image)
+            Assert.Equal("X", Vakje(gui, 0, 4).Text)
+            Assert.False(Vakje(gui, 0, 4).AllowDrop)
+
+            ' The model moved too: a knight's move from (0, 4) that is none from (2, 3) is refused.
+            LaatLos(New Point(2, 3), Vakje(gui, 2, 5))
+            Assert.Null(Vakje(gui, 2, 5).Image)
+            Assert.NotNull(Vakje(gui, 2, 3).Image)
         End Using
     End Sub
 
