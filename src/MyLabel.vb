@@ -35,6 +35,7 @@ Public Class MyLabel : Inherits Label
     End Sub
 
     Protected Overrides Sub OnFontChanged(ByVal e As System.EventArgs)
+        MyBase.OnFontChanged(e)
         Dock = DockStyle.Fill
     End Sub
 

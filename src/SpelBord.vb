@@ -165,15 +165,15 @@ Public Class SpelBord
     ''' </summary>
     Public Sub Lezen(ByVal padnaam As String)
         Try
-            Dim lezer As StreamReader = New StreamReader(padnaam)
-            lokatiepaard = Convert.ToInt32(lezer.ReadLine())
-            Dim a, b As Integer
-            For a = 0 To 7
-                For b = 0 To 7
-                    bord(a, b) = Convert.ToBoolean(lezer.ReadLine())
+            Using lezer As StreamReader = New StreamReader(padnaam)
+                lokatiepaard = Convert.ToInt32(lezer.ReadLine())
+                Dim a, b As Integer
+                For a = 0 To 7
+                    For b = 0 To 7
+                        bord(a, b) = Convert.ToBoolean(lezer.ReadLine())
+                    Next
                 Next
-            Next
-            lezer.Close()
+            End Using
         Catch e As Exception
             Throw e
         End Try
