@@ -70,7 +70,7 @@ Public Class Spelbord_GUI
     ''' one-cell margin. A 400 by 500 client gives 40 pixel cells, a 320 board and a location of
     ''' (40, 90).
     ''' </summary>
-    Private Sub Spelbord_GUI_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub Spelbord_GUI_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Dim a, c, d As Integer
         Dim minval As Integer
         minval = Math.Min(ClientSize.Width, ClientSize.Height)
